@@ -1,0 +1,4 @@
+Partial Class Radiology_RadiologyBillSearch
+    Inherits System.Web.UI.Page
+
+End Class
