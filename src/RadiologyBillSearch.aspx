@@ -1,4 +1,4 @@
-<%@ Page Language="VB" AutoEventWireup="false" CodeFile="RadiologyBillSearch.aspx.vb" Inherits="Radiology_RadiologyBillSearch" %>
+<%@ Page Language="VB" AutoEventWireup="false" CodeBehind="RadiologyBillSearch.aspx.vb" Inherits="Radiology_RadiologyBillSearch" %>
 
 <!DOCTYPE html PUBLIC "-//W3C//DTD XHTML 1.0 Transitional//EN" "http://www.w3.org/TR/xhtml1/DTD/xhtml1-transitional.dtd">
 <html xmlns="http://www.w3.org/1999/xhtml">
@@ -35,7 +35,7 @@
         <Div class="Slide">
                Bill Details</Div>
        
-        <asp:UpdatePanel ID="UpdParameter" runat="server" style="width: 100%;margin-top:0px !important">
+        <asp:UpdatePanel ID="UpdParameter" runat="server">
             <ContentTemplate>
 <table>
                             <tr>
@@ -99,6 +99,8 @@
                         
                         <asp:Repeater ID="RptBillDetails" runat="server">
                                 <HeaderTemplate>
+                            <table>
+                            <thead><tr><th>Sl No</th><th>Patient No</th><th>Name</th><th>Sex</th><th>Bill No</th><th>Bill Date</th><th>Ca/Cr</th><th>Investigation</th><th>Order No</th><th>Status</th></tr></thead>
                             <tbody>
                                 </HeaderTemplate>
                                 <ItemTemplate>
