@@ -1,4 +1,41 @@
 Partial Class Radiology_RadiologyBillSearch
     Inherits System.Web.UI.Page
 
+    Private Shared ReadOnly ConnectionString As String = ConfigurationManager.ConnectionStrings("HIS").ConnectionString
+
+    ' Runs sql with the given pairs of parameter name and value, and returns its rows.
+    Private Shared Function Query(ByVal sql As String, ByVal ParamArray parameters() As Object) As DataTable
+        Dim table As New DataTable()
+        Using connection As New NpgsqlConnection(ConnectionString), adapter As New NpgsqlDataAdapter(sql, connection)
+            For i As Integer = 0 To parameters.Length - 1 Step 2
+                adapter.SelectCommand.Parameters.AddWithValue(parameters(i), parameters(i + 1))
+            Next
+            adapter.Fill(table)
+        End Using
+        Return table
+    End Function
+
+    ' Lists the bill lines that meet every criterion given; an empty one is left out.
+    Protected Sub btnSearch_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.ServerClick
+        RptBillDetails.DataSource = Query("SELECT p.pt_no ""PT_NO"", p.ptc_name ""PTC_NAME"", p.ptc_sex ""PTC_SEX"", b.bm_no, b.bmc_slno ""BMC_SLNO"", " &
+            "b.bmd_date, b.bmc_cacr, i.pdc_desc, d.bdc_radorderno, b.bmc_cancel ""BMC_CANCEL"", d.bdn_refundamt ""BDN_REFUNDAMT"" " &
+            "FROM bill_master b JOIN patient p ON p.pt_no = b.pt_no JOIN bill_detail d ON d.bm_no = b.bm_no JOIN investigation i ON i.pdc_code = d.pdc_code " &
+            "WHERE (@ptno = '' OR b.pt_no = @ptno) " &
+            "AND (@from = '' OR b.bmd_date >= to_date(@from, 'DD/MM/YYYY')) AND (@to = '' OR b.bmd_date <= to_date(@to, 'DD/MM/YYYY')) " &
+            "AND (@investigation = '' OR d.pdc_code = @investigation) AND (@billno = '' OR b.bm_no = @billno) " &
+            "AND (@name = '' OR p.ptc_name ILIKE CASE @mode WHEN 'ST' THEN @name || '%' WHEN 'ED' THEN '%' || @name WHEN 'EX' THEN @name ELSE '%' || @name || '%' END) " &
+            "AND (@doctor = '' OR b.doc_code = @doctor) ORDER BY b.bmd_date, b.bm_no",
+            "ptno", txtPtNo.Value, "from", txtFromDate.Value, "to", txtToDate.Value, "investigation", hidInvestigation.Value,
+            "billno", txtBillNo.Value, "name", txtPtName.Value, "mode", cmbSearch.Value, "doctor", HidDoctor.Value)
+        RptBillDetails.DataBind()
+    End Sub
+
+    Protected Sub btnClear_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnClear.ServerClick
+        For Each field As HtmlInputControl In New HtmlInputControl() {txtPtNo, txtFromDate, txtToDate, txtInvestigation, hidInvestigation, txtBillNo, txtPtName, txtDoctor, HidDoctor}
+            field.Value = ""
+        Next
+        cmbSearch.Value = "AW"
+        RptBillDetails.DataSource = Nothing
+        RptBillDetails.DataBind()
+    End Sub
 End Class

@@ -26,6 +26,6 @@ Module Site
     Public Function Rows(page As String) As List(Of String())
         Return (From row As Match In Regex.Matches(page, "<tr onclick=""CollectSample\(this\);"">(.*?)</tr>", RegexOptions.Singleline)
                 Select (From cell As Match In Regex.Matches(row.Groups(1).Value, "<td[^>]*>(.*?)</td>", RegexOptions.Singleline)
-                        Select Regex.Replace(cell.Groups(1).Value, "<div[^>]*display:none.*?</div>|<[^>]+>|\s+", " ").Trim()).ToArray()).ToList()
+                        Select Regex.Replace(cell.Groups(1).Value, "(?s)<div[^>]*display:none.*?</div>|<[^>]+>|\s+", " ").Trim()).ToArray()).ToList()
     End Function
 End Module
