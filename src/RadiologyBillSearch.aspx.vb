@@ -15,6 +15,21 @@ Partial Class Radiology_RadiologyBillSearch
         Return table
     End Function
 
+    ' Names that start with text, by their codes, from sql's two columns.
+    Private Shared Function LookUp(ByVal sql As String, ByVal text As String) As Dictionary(Of String, String)
+        Return Query(sql, "text", text).Rows.Cast(Of DataRow)().ToDictionary(Function(row) CStr(row(0)), Function(row) CStr(row(1)))
+    End Function
+
+    <WebMethod()>
+    Public Shared Function GetInvestigations(ByVal text As String) As Dictionary(Of String, String)
+        Return LookUp("SELECT pdc_code, pdc_desc FROM investigation WHERE pdc_desc ILIKE @text || '%' ORDER BY pdc_desc", text)
+    End Function
+
+    <WebMethod()>
+    Public Shared Function GetDoctors(ByVal text As String) As Dictionary(Of String, String)
+        Return LookUp("SELECT doc_code, doc_name FROM doctor WHERE doc_name ILIKE @text || '%' ORDER BY doc_name", text)
+    End Function
+
     ' Lists the bill lines that meet every criterion given; an empty one is left out.
     Protected Sub btnSearch_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.ServerClick
         RptBillDetails.DataSource = Query("SELECT p.pt_no ""PT_NO"", p.ptc_name ""PTC_NAME"", p.ptc_sex ""PTC_SEX"", b.bm_no, b.bmc_slno ""BMC_SLNO"", " &

@@ -22,6 +22,13 @@ Module Site
         Return response.Content.ReadAsStringAsync().Result
     End Function
 
+    ' Calls the page method name with a JSON body and returns the JSON answer.
+    Public Function CallPageMethod(name As String, body As String) As String
+        Dim response = Client.PostAsync(PageUrl & "/" & name, New StringContent(body, Encoding.UTF8, "application/json")).Result
+        Assert.Equal(HttpStatusCode.OK, response.StatusCode)
+        Return response.Content.ReadAsStringAsync().Result
+    End Function
+
     ' The bill list's rows, each as the texts that its cells show.
     Public Function Rows(page As String) As List(Of String())
         Return (From row As Match In Regex.Matches(page, "<tr onclick=""CollectSample\(this\);"">(.*?)</tr>", RegexOptions.Singleline)
