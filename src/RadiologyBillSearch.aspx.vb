@@ -30,6 +30,15 @@ Partial Class Radiology_RadiologyBillSearch
         Return LookUp("SELECT doc_code, doc_name FROM doctor WHERE doc_name ILIKE @text || '%' ORDER BY doc_name", text)
     End Function
 
+    ' Accepts the bill for radiology: its lines get the next radiology order no, unless they have one. Returns the no.
+    <WebMethod()>
+    Public Shared Function CollectSample(ByVal ptNo As String, ByVal billNo As String, ByVal billSlno As String, ByVal billDate As String) As String
+        Return CStr(Query("WITH bill AS (SELECT bm_no FROM bill_master WHERE bm_no = @billno AND bmc_slno = @slno AND pt_no = @ptno AND bmd_date = @date), " &
+            "orderno AS (SELECT COALESCE((SELECT max(bdc_radorderno) FROM bill_detail WHERE bm_no IN (SELECT bm_no FROM bill)), nextval('radiology_order_seq')::text) AS no) " &
+            "UPDATE bill_detail SET bdc_radorderno = orderno.no FROM orderno WHERE bm_no IN (SELECT bm_no FROM bill) RETURNING orderno.no",
+            "ptno", ptNo, "billno", billNo, "slno", billSlno, "date", CDate(billDate)).Rows(0)(0))
+    End Function
+
     ' Lists the bill lines that meet every criterion given; an empty one is left out.
     Protected Sub btnSearch_ServerClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSearch.ServerClick
         RptBillDetails.DataSource = Query("SELECT p.pt_no ""PT_NO"", p.ptc_name ""PTC_NAME"", p.ptc_sex ""PTC_SEX"", b.bm_no, b.bmc_slno ""BMC_SLNO"", " &

@@ -1,4 +1,5 @@
-// The Radiology Bill Search page's own script: date pickers and the investigation and doctor look-ups.
+// The Radiology Bill Search page's own script: date pickers, the investigation and doctor look-ups, and
+// accepting a bill for radiology.
 
 // ASP.NET AJAX calls this after the page loads and after every partial postback, which replaces the fields.
 function pageLoad() {
@@ -27,5 +28,22 @@ function lookUp(field, hidden, method) {
         select: function (event, ui) { $(hidden).val(ui.item.code); }
     }).on("input", function () {
         if (this.value === "") $(hidden).val("");
+    });
+}
+
+// The keys of the bill that row holds in its hidden fields.
+function billOf(row) {
+    var field = function (name) { return $(row).find("input[id*=" + name + "_]").val(); };
+    return { ptNo: field("hidPtno"), billNo: field("hidBillNo"), billSlno: field("hidBillSlno"), billDate: field("hidBillDate") };
+}
+
+// Accepts the clicked row's bill for radiology and shows the order no it gets in that bill's rows.
+function CollectSample(row) {
+    var bill = billOf(row);
+    callPageMethod("CollectSample", bill, function (orderNo) {
+        $("tr").filter(function () {
+            var other = billOf(this);
+            return other.billNo === bill.billNo && other.billSlno === bill.billSlno;
+        }).find(".OrdrActnce").text(orderNo);
     });
 }
